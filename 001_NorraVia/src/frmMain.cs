@@ -140,27 +140,27 @@ namespace NorraVia
 					switch (ipr.Status.ToString())
 					{
 						case "OK":
-							txtIPResult.AppendText("IP Address: " + ipr.IPAddress + "\n");
-							txtIPResult.AppendText("City: " + ipr.City + "\n");
-							txtIPResult.AppendText("Country Code: " + ipr.CountryShort + "\n");
-							txtIPResult.AppendText("Country Name: " + ipr.CountryLong + "\n");
-							txtIPResult.AppendText("Postal Code: " + ipr.ZipCode + "\n");
-							txtIPResult.AppendText("Domain Name: " + ipr.DomainName + "\n");
-							txtIPResult.AppendText("ISP Name: " + ipr.InternetServiceProvider + "\n");
-							txtIPResult.AppendText("Latitude: " + ipr.Latitude + "\n");
-							txtIPResult.AppendText("Longitude: " + ipr.Longitude + "\n");
-							txtIPResult.AppendText("Region: " + ipr.Region + "\n");
-							txtIPResult.AppendText("Time Zone: " + ipr.TimeZone + "\n");
-							txtIPResult.AppendText("Net Speed: " + ipr.NetSpeed + "\n");
-							txtIPResult.AppendText("IDD Code: " + ipr.IDDCode + "\n");
-							txtIPResult.AppendText("Area Code: " + ipr.AreaCode + "\n");
-							txtIPResult.AppendText("Weather Station Code: " + ipr.WeatherStationCode + "\n");
-							txtIPResult.AppendText("Weather Station Name: " + ipr.WeatherStationName + "\n");
-							txtIPResult.AppendText("MCC: " + ipr.MCC + "\n");
-							txtIPResult.AppendText("MNC: " + ipr.MNC + "\n");
-							txtIPResult.AppendText("Mobile Brand: " + ipr.MobileBrand + "\n");
-							txtIPResult.AppendText("Elevation: " + ipr.Elevation + "\n");
-							txtIPResult.AppendText("Usage Type: " + ipr.UsageType + "\n");
+							txtIPResult.AppendText("IP Address: " + ipr.IPAddress + "\r\n");
+							txtIPResult.AppendText("City: " + ipr.City + "\r\n");
+							txtIPResult.AppendText("Country Code: " + ipr.CountryShort + "\r\n");
+							txtIPResult.AppendText("Country Name: " + ipr.CountryLong + "\r\n");
+							txtIPResult.AppendText("Postal Code: " + ipr.ZipCode + "\r\n");
+							txtIPResult.AppendText("Domain Name: " + ipr.DomainName + "\r\n");
+							txtIPResult.AppendText("ISP Name: " + ipr.InternetServiceProvider + "\r\n");
+							txtIPResult.AppendText("Latitude: " + ipr.Latitude + "\r\n");
+							txtIPResult.AppendText("Longitude: " + ipr.Longitude + "\r\n");
+							txtIPResult.AppendText("Region: " + ipr.Region + "\r\n");
+							txtIPResult.AppendText("Time Zone: " + ipr.TimeZone + "\r\n");
+							txtIPResult.AppendText("Net Speed: " + ipr.NetSpeed + "\r\n");
+							txtIPResult.AppendText("IDD Code: " + ipr.IDDCode + "\r\n");
+							txtIPResult.AppendText("Area Code: " + ipr.AreaCode + "\r\n");
+							txtIPResult.AppendText("Weather Station Code: " + ipr.WeatherStationCode + "\r\n");
+							txtIPResult.AppendText("Weather Station Name: " + ipr.WeatherStationName + "\r\n");
+							txtIPResult.AppendText("MCC: " + ipr.MCC + "\r\n");
+							txtIPResult.AppendText("MNC: " + ipr.MNC + "\r\n");
+							txtIPResult.AppendText("Mobile Brand: " + ipr.MobileBrand + "\r\n");
+							txtIPResult.AppendText("Elevation: " + ipr.Elevation + "\r\n");
+							txtIPResult.AppendText("Usage Type: " + ipr.UsageType + "\r\n");
 							break;
 						case "EMPTY_IP_ADDRESS":
 							MessageBox.Show("IP Address cannot be blank.");

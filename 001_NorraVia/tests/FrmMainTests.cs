@@ -1,3 +1,4 @@
+using System;
 using System.IO;
 using System.Reflection;
 using System.Windows.Forms;
@@ -40,8 +41,8 @@ namespace NorraVia.Tests
         {
             frmMain form = new frmMain();
             Assert.Null(Query(form, address));
-            string[] lines = form.txtIPResult.Text.TrimEnd('\n').Split('\n');
-            Assert.Equal(21, lines.Length);
+            string[] lines = form.txtIPResult.Text.Split(new[] { "\r\n" }, StringSplitOptions.None);
+            Assert.Equal(22, lines.Length);
             Assert.Equal(first, lines[0]);
             Assert.Equal(country, lines[2]);
             Assert.Equal("Usage Type: -", lines[20]);

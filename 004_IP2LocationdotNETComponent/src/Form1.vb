@@ -63,8 +63,7 @@ Public Class Form1
 
     'save the changes to the config file
     Private Sub SaveSettingsButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveSettingsButton.Click
-        SaveSettings()
-        ToggleSettingsButtons(False)
+        If SaveSettings() Then ToggleSettingsButtons(False)
     End Sub
 
     'called when the form is being displayed
@@ -159,14 +158,14 @@ Public Class Form1
     End Sub
 
     'this saves the settings into the configuration file
-    Private Sub SaveSettings()
+    Private Function SaveSettings() As Boolean
         Dim objw As StreamWriter
 
         'see if we have the valid settings first
         if(BINFile.Text.Trim = "") then
             ' A BIN path is required, but the licence line may be saved empty.
             msgbox("Please select a valid BIN database file.")
-            Exit Sub
+            Return False
         end if
 
         'now we save the settings
@@ -183,10 +182,12 @@ Public Class Form1
 
             'and now, reload the settings
             LoadSettings()
+            Return True
         Catch ex As Exception
-            'no need to display error msg
+            MsgBox(ex.Message)
+            Return False
         End Try
-    End Sub
+    End Function
 
     'called when a tab has been selected
     Private Sub AllTabs_Selected(sender As Object, e As System.Windows.Forms.TabControlEventArgs) Handles AllTabs.Selected
@@ -406,7 +407,7 @@ Public Class Form1
         stringData.AppendLine(String.Join(",", _
                                             columns.Select( _
                                                 Function(column) _
-                                                    """" & Convert.ToString(column.HeaderText) & """" _
+                                                    """" & Convert.ToString(column.HeaderText).Replace("""", """""") & """" _
                                                 ). _
                                             ToArray))
 
@@ -415,7 +416,7 @@ Public Class Form1
             dim cells = row.Cells.Cast(Of DataGridViewCell)()
             stringData.AppendLine(String.Join(",",
                 cells.Select(Function(cell) _
-                    """" & Convert.ToString(cell.Value) & """" _
+                    """" & Convert.ToString(cell.Value).Replace("""", """""") & """" _
                 ).
                 ToArray))
         next

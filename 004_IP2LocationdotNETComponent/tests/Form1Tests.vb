@@ -78,6 +78,17 @@ Public Class Form1Tests
         Choose(form.LicenseFileDialog, InFolder("license.key"))
         Assert.Equal("Please select a valid BIN database file.", Answered(AddressOf form.SaveSettingsButton.PerformClick))
         Assert.False(File.Exists(Config))
+        Assert.True(form.SaveSettingsButton.Enabled)
+
+        ' A config file that cannot be written is reported, and the changes stay unsaved.
+        Choose(form.BINIPv4FileDialog, Database)
+        Directory.CreateDirectory(Config)
+        Try
+            Assert.Equal("Access to the path '" & Config & "' is denied.", Answered(AddressOf form.SaveSettingsButton.PerformClick))
+            Assert.True(form.SaveSettingsButton.Enabled)
+        Finally
+            Directory.Delete(Config)
+        End Try
     End Sub
 
     <Fact>
