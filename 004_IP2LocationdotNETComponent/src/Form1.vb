@@ -73,9 +73,9 @@ Public Class Form1
 
         'Update the static strings
         Copyright.Text= "Copyright © vendor.example " & DateTime.Now.Year.ToString()
-        Version.Text = "v" & strVersion.ToString()
+        Version.Text = "v" & strVersion
 
-        AboutStr.Text = "IP2Location .NET Component " & vbCrLf & "Version " & strVersion.ToString()
+        AboutStr.Text = "IP2Location .NET Component " & vbCrLf & "Version " & strVersion
         AboutCopyright.Text = Copyright.Text
 
         'load the settings and display them
